@@ -233,7 +233,7 @@ Public Class Form1
             End Select
 
             ' The tables are read as Shift_JIS and must sit next to the executable.
-            Dim sr As StreamReader = New StreamReader(Application.StartupPath & "\" & FILE1_NAME,
+            Dim sr As StreamReader = New StreamReader(Path.Combine(Application.StartupPath, FILE1_NAME),
                                                       System.Text.Encoding.GetEncoding("shift-jis"))
 
             Dim line As String
@@ -749,7 +749,7 @@ Public Class Form1
         Dim angle_msd As Decimal
         Dim rad As Decimal
         Dim temp_ao As Decimal
-        Dim sr As StreamReader = New StreamReader(Application.StartupPath & "\" & FILE1_NAME,
+        Dim sr As StreamReader = New StreamReader(Path.Combine(Application.StartupPath, FILE1_NAME),
                                                       System.Text.Encoding.GetEncoding("shift-jis"))
 
         Dim line As String
@@ -799,7 +799,7 @@ Public Class Form1
         Dim shuu2 As String
         Dim shuu3 As String
 
-        Dim sr As StreamReader = New StreamReader(Application.StartupPath & "\" & FILE2_NAME,
+        Dim sr As StreamReader = New StreamReader(Path.Combine(Application.StartupPath, FILE2_NAME),
                                                           System.Text.Encoding.GetEncoding("shift-jis"))
 
         Dim line As String
@@ -854,7 +854,7 @@ Public Class Form1
         Dim mn As String
         Dim se As String
 
-        Dim sr As StreamReader = New StreamReader(Application.StartupPath & "\" & FILE3_NAME,
+        Dim sr As StreamReader = New StreamReader(Path.Combine(Application.StartupPath, FILE3_NAME),
                                               System.Text.Encoding.GetEncoding("shift-jis"))
         Dim line As String
 
@@ -891,7 +891,7 @@ Public Class Form1
     ''' </summary>
     Private Sub savepic()
         If PictureBox1.Image IsNot Nothing Then
-            PictureBox1.Image.Save(Application.StartupPath & "\" & BMP_NAME)
+            PictureBox1.Image.Save(Path.Combine(Application.StartupPath, BMP_NAME))
         End If
     End Sub
 
@@ -899,7 +899,7 @@ Public Class Form1
     ''' Opens the saved file with the program Windows associates with its extension.
     ''' </summary>
     Private Sub openpic()
-        Process.Start(Application.StartupPath & "\" & BMP_NAME)
+        Process.Start(Path.Combine(Application.StartupPath, BMP_NAME))
     End Sub
 
     Private Sub バージョンToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles バージョンToolStripMenuItem.Click

@@ -22,6 +22,58 @@ Public Class Form1Tests
         Return text
     End Function
 
+    ' Fills 呼び径, 全長 and 材料コード, presses 確定 with no zumenn.bmp left from before, and
+    ' returns the message shown; openpic's own message when the drawing is saved.
+    Private Shared Function Draw(form As Form1, size As String, length As String, code As String) As String
+        form.Controls("TextBox1").Text = size
+        form.Controls("TextBox2").Text = length
+        form.Controls("TextBox3").Text = code
+        File.Delete(BitmapPath)
+        Return MessageShownBy(AddressOf CType(form.Controls("Button1"), Button).PerformClick)
+    End Function
+
+    Private Shared ReadOnly Property BitmapPath As String
+        Get
+            Return Path.Combine(Application.StartupPath, "zumenn.bmp")
+        End Get
+    End Property
+
+    ' The head's face line, at 端面表示 (120) × ピクセル数 (4) across and a few pixels above the
+    ' axis at 520.
+    Private Shared Function FaceLinePixel() As Color
+        Using drawing As New Bitmap(BitmapPath)
+            Assert.Equal(New Size(840, 1188), drawing.Size)
+            Return drawing.GetPixel(120 * 4, 515)
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub ConfirmDrawsAndSavesTheBolt()
+        Using form As New Form1()
+            form.Show()
+            Draw(form, "5", "20", "cm")
+            Assert.Equal(Color.Black.ToArgb(), FaceLinePixel().ToArgb())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ConfirmWithAnUnknownSizeDrawsOnlyFrameAndTitleBlock()
+        Using form As New Form1()
+            form.Show()
+            Draw(form, "7", "20", "cm")
+            Assert.NotEqual(Color.Black.ToArgb(), FaceLinePixel().ToArgb())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ConfirmWithoutLengthShowsTheConversionErrorAndSavesNothing()
+        Using form As New Form1()
+            form.Show()
+            Assert.Equal("Conversion from string """" to type 'Decimal' is not valid.", Draw(form, "5", "", "cm"))
+            Assert.False(File.Exists(BitmapPath))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub EnterMovesFocusToTheNextField()
         Using form As New Form1()
