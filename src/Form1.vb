@@ -192,8 +192,10 @@ Public Class Form1
             g.DrawString(ARTICLE_NAME, f20, Brushes.Black, 135 * pixcell, 277 * pixcell)
 
             Dim mtrl_group As Tuple(Of String, String) = mtrl()
+            TextBox4.Text = mtrl_group.Item1
 
             Dim mtrl_gro As Tuple(Of String, String) = mtrl()
+            TextBox5.Text = mtrl_gro.Item2
 
             ' The material name fills the material cell. Item2 goes under the heat treatment
             ' heading.

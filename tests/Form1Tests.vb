@@ -53,6 +53,8 @@ Public Class Form1Tests
             form.Show()
             Draw(form, "5", "20", "cm")
             Assert.Equal(Color.Black.ToArgb(), FaceLinePixel().ToArgb())
+            Assert.Equal("SCM435", form.Controls("TextBox4").Text)
+            Assert.Equal("焼入焼戻し　HRC33-39", form.Controls("TextBox5").Text)
         End Using
     End Sub
 
