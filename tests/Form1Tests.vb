@@ -32,11 +32,7 @@ Public Class Form1Tests
         Return MessageShownBy(AddressOf CType(form.Controls("Button1"), Button).PerformClick)
     End Function
 
-    Private Shared ReadOnly Property BitmapPath As String
-        Get
-            Return Path.Combine(Application.StartupPath, "zumenn.bmp")
-        End Get
-    End Property
+    Private Shared ReadOnly BitmapPath As String = Path.Combine(Application.StartupPath, "zumenn.bmp")
 
     ' The head's face line, at 端面表示 (120) × ピクセル数 (4) across and a few pixels above the
     ' axis at 520.
