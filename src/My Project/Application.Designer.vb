@@ -2,7 +2,6 @@ Namespace My
 
     Partial Friend Class MyApplication
 
-        <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.WindowsApplication1.Form1
         End Sub
