@@ -779,7 +779,7 @@ Public Class Form1
                 angle_msd = Math.Asin(line3 / 2 / (outline / 2)) * (180 / Math.PI)
 
 
-                rad = Math.Atan(line3 / 2) / (outline / 2 - column5 / 2) * (180 / Math.PI)
+                rad = Math.Atan(line3 / 2 / (outline / 2 - column5 / 2)) * (180 / Math.PI)
 
 
                 temp_ao = PCD

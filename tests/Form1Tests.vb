@@ -51,6 +51,13 @@ Public Class Form1Tests
             Assert.Equal(Color.Black.ToArgb(), FaceLinePixel().ToArgb())
             Assert.Equal("SCM435", form.Controls("TextBox4").Text)
             Assert.Equal("焼入焼戻し　HRC33-39", form.Controls("TextBox5").Text)
+            ' At ピクセル数 8 the M10 end view's inner arc (centre 45 × 8 = 360, 520; radius
+            ' (18.3 − 2) / 2 × 8) runs up to the slot line at 520 − 2.5 / 2 × 8 = 510.
+            form.Controls("TextBox8").Text = "8"
+            Draw(form, "10", "40", "cm")
+            Using drawing As New Bitmap(BitmapPath)
+                Assert.Equal(Color.Black.ToArgb(), drawing.GetPixel(424, 512).ToArgb())
+            End Using
         End Using
     End Sub
 
