@@ -36,6 +36,8 @@ Public Class Form1
     ''' and skips saving.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim g As Graphics = Nothing
+        Dim sr As StreamReader = Nothing
         Try
 
             Dim headlen As Decimal = 130
@@ -74,7 +76,7 @@ Public Class Form1
 
             '-------------
 
-            Dim g As Graphics = Graphics.FromImage(PictureBox1.Image)
+            g = Graphics.FromImage(PictureBox1.Image)
 
             Dim P1 As New Pen(Color.Black, 1)
 
@@ -235,7 +237,7 @@ Public Class Form1
             End Select
 
             ' The tables are read as Shift_JIS and must sit next to the executable.
-            Dim sr As StreamReader = New StreamReader(Path.Combine(Application.StartupPath, FILE1_NAME),
+            sr = New StreamReader(Path.Combine(Application.StartupPath, FILE1_NAME),
                                                       System.Text.Encoding.GetEncoding("shift-jis"))
 
             Dim line As String
@@ -738,6 +740,9 @@ Public Class Form1
         Catch ex As Exception
             MsgBox(ex.Message)
 
+        Finally
+            If sr IsNot Nothing Then sr.Close()
+            If g IsNot Nothing Then g.Dispose()
         End Try
 
     End Sub
