@@ -72,6 +72,7 @@ Public Class Form1
             ' The sheet is 210 × 297 mm at magn = 4 px per mm, i.e. 840 × 1188 px. pixcell repeats
             ' this factor for the frame, and the axis position below also assumes 4, so all three
             ' must change together.
+            If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
             PictureBox1.Image = New Bitmap(210 * magn, 297 * magn)
 
             '-------------
