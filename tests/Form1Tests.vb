@@ -34,12 +34,11 @@ Public Class Form1Tests
 
     Private Shared ReadOnly BitmapPath As String = Path.Combine(Application.StartupPath, "zumenn.bmp")
 
-    ' The head's face line, at 端面表示 (120) × ピクセル数 (4) across and a few pixels above the
-    ' axis at 520.
-    Private Shared Function FaceLinePixel() As Color
+    ' The saved drawing's pixel at x, y.
+    Private Shared Function DrawingPixel(x As Integer, y As Integer) As Color
         Using drawing As New Bitmap(BitmapPath)
             Assert.Equal(New Size(840, 1188), drawing.Size)
-            Return drawing.GetPixel(120 * 4, 515)
+            Return drawing.GetPixel(x, y)
         End Using
     End Function
 
@@ -48,16 +47,16 @@ Public Class Form1Tests
         Using form As New Form1()
             form.Show()
             Draw(form, "5", "20", "cm")
-            Assert.Equal(Color.Black.ToArgb(), FaceLinePixel().ToArgb())
+            ' The head's face line, at 端面表示 (120) × ピクセル数 (4) across and a few pixels above
+            ' the axis at 520.
+            Assert.Equal(Color.Black.ToArgb(), DrawingPixel(120 * 4, 515).ToArgb())
             Assert.Equal("SCM435", form.Controls("TextBox4").Text)
             Assert.Equal("焼入焼戻し　HRC33-39", form.Controls("TextBox5").Text)
             ' At ピクセル数 8 the M10 end view's inner arc (centre 45 × 8 = 360, 520; radius
             ' (18.3 − 2) / 2 × 8) runs up to the slot line at 520 − 2.5 / 2 × 8 = 510.
             form.Controls("TextBox8").Text = "8"
             Draw(form, "10", "40", "cm")
-            Using drawing As New Bitmap(BitmapPath)
-                Assert.Equal(Color.Black.ToArgb(), drawing.GetPixel(424, 512).ToArgb())
-            End Using
+            Assert.Equal(Color.Black.ToArgb(), DrawingPixel(424, 512).ToArgb())
         End Using
     End Sub
 
@@ -66,7 +65,7 @@ Public Class Form1Tests
         Using form As New Form1()
             form.Show()
             Draw(form, "7", "20", "cm")
-            Assert.NotEqual(Color.Black.ToArgb(), FaceLinePixel().ToArgb())
+            Assert.NotEqual(Color.Black.ToArgb(), DrawingPixel(120 * 4, 515).ToArgb())
         End Using
     End Sub
 
