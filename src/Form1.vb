@@ -65,13 +65,12 @@ Public Class Form1
             dusizePCD = TextBox8.Text
 
             startpoint = TextBox9.Text
-            magn = 4
-            pixcell = 4%
+            magn = PIX_SIZE
+            pixcell = PIX_SIZE
 
 
-            ' The sheet is 210 × 297 mm at magn = 4 px per mm, i.e. 840 × 1188 px. pixcell repeats
-            ' this factor for the frame, and the axis position below also assumes 4, so all three
-            ' must change together.
+            ' The sheet is 210 × 297 mm at magn = PIX_SIZE = 4 px per mm, i.e. 840 × 1188 px.
+            ' pixcell, the frame and the axis position below take the same PIX_SIZE.
             If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
             PictureBox1.Image = New Bitmap(210 * magn, 297 * magn)
 
@@ -208,7 +207,7 @@ Public Class Form1
 
             ' dusizePCD is pixels per mm of the part and the sheet has 4 px per mm, so the scale
             ' reads dusizePCD / 4: 4 gives "1/1" and 8 gives "2/1".
-            Dim MI As Decimal = dusizePCD / 4
+            Dim MI As Decimal = dusizePCD / PIX_SIZE
 
             g.DrawString(CStr(MI) & "/1", f20, Brushes.Black, 175 * pixcell, 246 * pixcell)
 
@@ -232,7 +231,7 @@ Public Class Form1
             ' "ab" the first branch gives "SMFM05X020AB".
             Select Case 8
                 Case Is >= angmsd_group.Item3
-                    g.DrawString("SMFM0" & namet & "X" & size_str & mtr, f20, Brushes.Black, 136 * pixcell, 267 * pixcell)
+                    g.DrawString(SMF_NAME & "0" & namet & "X" & size_str & mtr, f20, Brushes.Black, 136 * pixcell, 267 * pixcell)
                 Case Is < angmsd_group.Item3
                     g.DrawString(FH_NAME & namet & "X" & size_str & mtr, f20, Brushes.Black, 136 * pixcell, 267 * pixcell)
             End Select
@@ -303,7 +302,7 @@ Public Class Form1
                     ' The part axis sits 130 mm from the top of the sheet: 130 × 4 = 520 px. This
                     ' uses the sheet's 4 px per mm, not dusizePCD, so the axis does not move when
                     ' the scale changes.
-                    Dim s_centreline As Decimal = headlen * 4
+                    Dim s_centreline As Decimal = headlen * PIX_SIZE
 
                     ' This is the offset unit in pixels for leaders and labels. It is not
                     ' multiplied by dusizePCD, so annotation spacing stays fixed while the part
