@@ -195,15 +195,13 @@ Public Class Form1
 
             Dim mtrl_group As Tuple(Of String, String) = mtrl()
             TextBox4.Text = mtrl_group.Item1
-
-            Dim mtrl_gro As Tuple(Of String, String) = mtrl()
-            TextBox5.Text = mtrl_gro.Item2
+            TextBox5.Text = mtrl_group.Item2
 
             ' The material name fills the material cell. Item2 goes under the heat treatment
             ' heading.
             g.DrawString(mtrl_group.Item1, f20, Brushes.Black, 80 * pixcell, 246 * pixcell)
 
-            g.DrawString(mtrl_gro.Item2, f12, Brushes.Black, 71 * pixcell, 260 * pixcell)
+            g.DrawString(mtrl_group.Item2, f12, Brushes.Black, 71 * pixcell, 260 * pixcell)
 
             ' dusizePCD is pixels per mm of the part and the sheet has 4 px per mm, so the scale
             ' reads dusizePCD / 4: 4 gives "1/1" and 8 gives "2/1".
@@ -331,13 +329,11 @@ Public Class Form1
 
                     Dim genten As Decimal
 
-                    Dim angmsd_group2 As Tuple(Of Decimal, Decimal, Decimal) = angmsd()
-
                     ' This is the half chord where the slot lines at plus and minus line3/2 meet
                     ' the head circle. Item1 is asin(line3 / column 5) in degrees. With column 5 =
                     ' 20, line3 = 4 and dusizePCD = 4, Item1 is 11.54, remain_size is 80 px and
                     ' genten is 40 × cos 11.54° ≈ 39.2 px.
-                    genten = remain_size / 2 * Math.Cos(angmsd_group2.Item1 / 180 * Math.PI)
+                    genten = remain_size / 2 * Math.Cos(angmsd_group.Item1 / 180 * Math.PI)
 
                     g.DrawLine(P2, centlinelen - genten, s_centreline - old_line3 / 2, centlinelen + genten, s_centreline - old_line3 / 2) 'Line
 
@@ -346,13 +342,13 @@ Public Class Form1
                     ' Each arc stops Item1 degrees short of the horizontal on both sides, so its
                     ' ends land on the slot lines. GDI+ angles run clockwise with y pointing down,
                     ' so a start of 180 + Item1 lies on the upper half.
-                    g.DrawArc(P2, centlinelen - remain_size / 2, s_centreline - remain_size / 2, remain_size, remain_size, 180 + angmsd_group2.Item1, 180 - angmsd_group2.Item1 * 2)
+                    g.DrawArc(P2, centlinelen - remain_size / 2, s_centreline - remain_size / 2, remain_size, remain_size, 180 + angmsd_group.Item1, 180 - angmsd_group.Item1 * 2)
 
-                    g.DrawArc(P2, centlinelen - remain_size / 2, s_centreline - remain_size / 2, remain_size, remain_size, angmsd_group2.Item1, 180 - angmsd_group2.Item1 * 2)
+                    g.DrawArc(P2, centlinelen - remain_size / 2, s_centreline - remain_size / 2, remain_size, remain_size, angmsd_group.Item1, 180 - angmsd_group.Item1 * 2)
 
-                    g.DrawArc(P2, centlinelen - remain_size / 2 + smallwid / 2, s_centreline - remain_size / 2 + smallwid / 2, remain_size - smallwid, remain_size - smallwid, 360 - angmsd_group2.Item2, angmsd_group2.Item2 * 2)
+                    g.DrawArc(P2, centlinelen - remain_size / 2 + smallwid / 2, s_centreline - remain_size / 2 + smallwid / 2, remain_size - smallwid, remain_size - smallwid, 360 - angmsd_group.Item2, angmsd_group.Item2 * 2)
 
-                    g.DrawArc(P2, centlinelen - remain_size / 2 + smallwid / 2, s_centreline - remain_size / 2 + smallwid / 2, remain_size - smallwid, remain_size - smallwid, 180 - angmsd_group2.Item2, angmsd_group2.Item2 * 2)
+                    g.DrawArc(P2, centlinelen - remain_size / 2 + smallwid / 2, s_centreline - remain_size / 2 + smallwid / 2, remain_size - smallwid, remain_size - smallwid, 180 - angmsd_group.Item2, angmsd_group.Item2 * 2)
 
                     g.DrawLine(P2, s_linewid, s_centreline - remain_size / 2, s_linewid, s_centreline - old_line3 / 2)
 
@@ -599,9 +595,6 @@ Public Class Form1
 
                     g.DrawString(blank, f9, Brushes.Black, centlinelen + 2 * count_side, s_centreline - remain_size / 2 - 32 * count_side)
 
-                    Dim tap_size_text_group As Tuple(Of String, String, String) = nejiil()
-                    Dim tap_size_textbo As Tuple(Of String, String, String) = nejiil()
-
 
                     ' The length label is centred over the middle section when there is one, and
                     ' over head and thread when there is not. A negative value matches neither
@@ -616,13 +609,13 @@ Public Class Form1
                                          (uncenterline_len / 2) - 4 * count_side _
                                          , s_centreline - remain_size / 2 - 34 * count_side)
 
-                            g.DrawString(tap_size_text_group.Item2, f9, Brushes.Black, _
+                            g.DrawString(tap_size_group.Item2, f9, Brushes.Black, _
                                          s_linewid + (s_hole_size_t / 2) + (trunk_add / 2) + _
                                          (add_size / 2) + _
                                          (uncenterline_len / 2) + 5 * count_side _
                                          , s_centreline - remain_size / 2 - 35 * count_side)
 
-                            g.DrawString(tap_size_textbo.Item3, f9, Brushes.Black, _
+                            g.DrawString(tap_size_group.Item3, f9, Brushes.Black, _
                                          s_linewid + (s_hole_size_t / 2) + (trunk_add / 2) + _
                                          (add_size / 2) + _
                                          (uncenterline_len / 2) + 3 * count_side _
@@ -634,13 +627,13 @@ Public Class Form1
                                          (add_size / 2) - 4 * count_side _
                                          , s_centreline - remain_size / 2 - 34 * count_side)
 
-                            g.DrawString(tap_size_text_group.Item2, f9, Brushes.Black, _
+                            g.DrawString(tap_size_group.Item2, f9, Brushes.Black, _
                                          s_linewid + (s_hole_size_t / 2) + (trunk_add / 2) + _
                                          (add_size / 2) + _
                                          5 * count_side _
                                          , s_centreline - remain_size / 2 - 35 * count_side)
 
-                            g.DrawString(tap_size_textbo.Item3, f9, Brushes.Black, _
+                            g.DrawString(tap_size_group.Item3, f9, Brushes.Black, _
                                              s_linewid + (s_hole_size_t / 2) + (trunk_add / 2) + _
                                              (add_size / 2) + _
                                              3 * count_side _
