@@ -50,8 +50,6 @@ Public Class Form1
             Dim linewid As Decimal
             Dim magn As Integer
             Dim pixcell As Decimal
-            Dim add As Decimal
-            Dim Radius As Decimal
 
             ' The text is converted to Decimal implicitly, so empty or non-numeric input throws
             ' here.
@@ -309,8 +307,6 @@ Public Class Form1
 
                     Dim remain_size As Decimal = CDec(Hole_pita) * dusizePCD
 
-                    Dim round As Decimal = size * dusizePCD
-
                     Dim old_line3 As Decimal = CDec(line3) * dusizePCD
 
                     Dim smallwid As Decimal = CDec(column5) * dusizePCD
@@ -369,7 +365,7 @@ Public Class Form1
 
                     g.DrawLine(P2, s_linewid, s_centreline + remain_size / 2, s_linewid + s_hole_size_t, s_centreline + remain_size / 2)
 
-                    Dim trunk_add As Decimal = add * dusizePCD
+                    Dim trunk_add As Decimal
 
                     ' This is the axial run of the cone from the head diameter down to the PCD
                     ' diameter. With size_add = 90, tan 45° = 1, so a 20 mm head over a 10 mm
@@ -545,8 +541,6 @@ Public Class Form1
                     Dim angle_r As Decimal = 90 - CDec(size_add) / 2
 
                     Dim radiust As Decimal
-
-                    radiust = Radius * dusizePCD
 
 
                     ' Head radius times tan(90 − size_add / 2). With size_add 90 this equals
