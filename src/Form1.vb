@@ -754,24 +754,23 @@ Public Class Form1
             Dim strs() As String = line.Split(",")
             Dim size1 As String = strs(0)
             Dim PCD As String = strs(2)
-            Dim outline As String = strs(5)
+            Dim Hole_pita As String = strs(5)
             Dim line3 As String = strs(13)
             Dim column5 As String = strs(16)
 
             size1 = size1.Replace("""", "")
             PCD = PCD.Replace("""", "")
-            outline = outline.Replace("""", "")
+            Hole_pita = Hole_pita.Replace("""", "")
             line3 = line3.Replace("""", "")
             column5 = column5.Replace("""", "")
 
             If "M" & namest = size1 Then
-                ' outline here is column 5, the same field drawn as Hole_pita, so this is
-                ' asin(line3 / column 5). A line3 larger than column 5 makes Asin return NaN, and
-                ' assigning that to a Decimal throws.
-                angle_msd = Math.Asin(line3 / 2 / (outline / 2)) * (180 / Math.PI)
+                ' This is asin(line3 / Hole_pita). A line3 larger than Hole_pita makes Asin return
+                ' NaN, and assigning that to a Decimal throws.
+                angle_msd = Math.Asin(line3 / 2 / (Hole_pita / 2)) * (180 / Math.PI)
 
 
-                rad = Math.Atan(line3 / 2 / (outline / 2 - column5 / 2)) * (180 / Math.PI)
+                rad = Math.Atan(line3 / 2 / (Hole_pita / 2 - column5 / 2)) * (180 / Math.PI)
 
 
                 temp_ao = PCD
